@@ -114,9 +114,9 @@ Module InitValue_HPA100_16
         InitValue_Config_Protect(40) = 85
         InitValue_Config_Protect(41) = 1
         ' A UShort cannot take a negative constant directly. Negative temperature limits therefore
-        ' start as a Short and go through SharedFun.Cuint16 before landing in the slot.
-        InitValue_Config_Protect(42) = NorleNix.SharedFun.Cuint16(CShort(-10))
-        InitValue_Config_Protect(43) = NorleNix.SharedFun.Cuint16(CShort(-20))
+        ' go through SharedFun.Cuint16 before landing in the slot.
+        InitValue_Config_Protect(42) = NorleNix.SharedFun.Cuint16(-10)
+        InitValue_Config_Protect(43) = NorleNix.SharedFun.Cuint16(-20)
         InitValue_Config_Protect(44) = 0
         InitValue_Config_Protect(45) = 1
         InitValue_Config_Protect(46) = 60
@@ -128,16 +128,16 @@ Module InitValue_HPA100_16
         InitValue_Config_Protect(52) = 55
         InitValue_Config_Protect(53) = 1
         InitValue_Config_Protect(54) = 0
-        InitValue_Config_Protect(55) = NorleNix.SharedFun.Cuint16(CShort(-10))
-        InitValue_Config_Protect(56) = NorleNix.SharedFun.Cuint16(CShort(-1))
+        InitValue_Config_Protect(55) = NorleNix.SharedFun.Cuint16(-10)
+        InitValue_Config_Protect(56) = NorleNix.SharedFun.Cuint16(-1)
         InitValue_Config_Protect(57) = 1
         InitValue_Config_Protect(58) = 50
         InitValue_Config_Protect(59) = 65
         InitValue_Config_Protect(60) = 60
         InitValue_Config_Protect(61) = 1
         InitValue_Config_Protect(62) = 0
-        InitValue_Config_Protect(63) = NorleNix.SharedFun.Cuint16(CShort(-20))
-        InitValue_Config_Protect(64) = NorleNix.SharedFun.Cuint16(CShort(-10))
+        InitValue_Config_Protect(63) = NorleNix.SharedFun.Cuint16(-20)
+        InitValue_Config_Protect(64) = NorleNix.SharedFun.Cuint16(-10)
         InitValue_Config_Protect(65) = 5
 
         ' Built only after every default is in place. The count passed is each enum's 总数 (51, 17
