@@ -21,9 +21,9 @@ Public Class RegisterTests
         Assert.Equal(51, BigConfig_Module.ConfigList.Count)
         Assert.Equal(17, BigConfig_Battery.ConfigList.Count)
         Assert.Equal(66, BigConfig_Protect.ConfigList.Count)
-        Assert.Equal(CUShort(1234), BigConfig_Module.ConfigList(0).IndataValue)
+        Assert.Equal(CUShort(1234), BigConfig_Module.ConfigList(Config_Module.密码).IndataValue)
         Assert.Equal(CUShort(65526), BigConfig_Protect.ConfigList(Config_Protect.环境低温告警).IndataValue)
-        Assert.Equal(CUShort(65535), BigConfig_Protect.ConfigList(56).ModValue)
+        Assert.Equal(CUShort(65535), BigConfig_Protect.ConfigList(Config_Protect.充电低温保护恢复).ModValue)
     End Sub
 
     <Fact>
